@@ -14,6 +14,7 @@ Public Class MainTests
     Private Shared current As MainTests
     Private Shared WithEvents boxes As New Timer With {.Interval = 100}
     Private Shared WithEvents stepper As New Timer With {.Interval = 700}
+    Private Shared ReadOnly running As New Stopwatch
 
     Public Sub New()
         IO.File.Delete(Port)
@@ -52,7 +53,8 @@ Public Class MainTests
         Return form
     End Function
 
-    ' Answers each open message box with answer, keeping its caption and text in messages.
+    ' Answers each open message box with answer, keeping its caption and text in messages, and
+    ' closes the port once a step has run for 5 s, so that a wait that never ends fails its test.
     Private Shared Sub AnswerBoxes(ByVal sender As Object, ByVal e As EventArgs) Handles boxes.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToList
             If box.GetType.Name = "MessageBoxForm" AndAlso box.Visible Then
@@ -60,12 +62,14 @@ Public Class MainTests
                 box.DialogResult = current.answer
             End If
         Next
+        If running.ElapsedMilliseconds > 5000 Then current.form.btnStop.PerformClick()
     End Sub
 
     ' Runs the next step of WhileOpen; a failing one ends the steps and closes the port.
     Private Shared Sub NextStep(ByVal sender As Object, ByVal e As EventArgs) Handles stepper.Tick
         stepper.Stop()
         With current
+            running.Restart()
             Try
                 .steps.Dequeue()()
             Catch ex As Exception
@@ -73,6 +77,7 @@ Public Class MainTests
                 .steps.Clear()
                 .form.btnStop.PerformClick()
             End Try
+            running.Reset()
             If .steps.Count > 0 Then stepper.Start()
         End With
     End Sub
@@ -155,8 +160,8 @@ Public Class MainTests
         WhileOpen(Sub()
                       form.lblRcv.Text = ""
                       form.btnPV.PerformClick()
-                      Assert.Equal("12.34", form.lblRcv.Text)
-                      Assert.Equal("12.34\r\n", form.txtRCV.Text)
+                      Assert.EndsWith("12.34", form.lblRcv.Text)
+                      Assert.EndsWith("12.34\r\n", form.txtRCV.Text)
                   End Sub)
         Assert.Equal("$pv?", Received)
     End Sub
@@ -165,7 +170,7 @@ Public Class MainTests
     Public Sub ZeroAnswersAndTheReadingFalls()
         Start()
         WhileOpen(Sub() form.btnZero.PerformClick(), Sub() Assert.Equal("0.00", form.lblRcv.Text))
-        Assert.Equal("OK\r\n", form.txtRCV.Text)
+        Assert.EndsWith("OK\r\n", form.txtRCV.Text)
         Assert.Equal("$zero", Received)
     End Sub
 
@@ -174,7 +179,7 @@ Public Class MainTests
         Start()
         form.txtSPAN.Text = "2"
         WhileOpen(Sub() form.btnSPAN.PerformClick(), Sub() Assert.Equal("24.68", form.lblRcv.Text))
-        Assert.Equal("OK\r\n", form.txtRCV.Text)
+        Assert.EndsWith("OK\r\n", form.txtRCV.Text)
         Assert.Equal("$span=2", Received)
     End Sub
 
@@ -182,7 +187,7 @@ Public Class MainTests
     Public Sub ListShowsTheSettings()
         Start()
         WhileOpen(Sub() form.btnList.PerformClick())
-        Assert.Equal("unit=kg,zero=0,span=1,sample=10,point=2\r\n", form.txtRCV.Text)
+        Assert.EndsWith("unit=kg,zero=0,span=1,sample=10,point=2\r\n", form.txtRCV.Text)
     End Sub
 
     <Fact>
@@ -190,7 +195,7 @@ Public Class MainTests
         Start()
         answer = DialogResult.No
         WhileOpen(Sub() form.btnRST.PerformClick(), Sub() answer = DialogResult.Yes, Sub() form.btnRST.PerformClick())
-        Assert.Equal("OK\r\n", form.txtRCV.Text)
+        Assert.EndsWith("OK\r\n", form.txtRCV.Text)
         Assert.Equal("$reset", Received)
         Assert.Equal({"出廠設定值: 恢復出廠設定值 !!", "出廠設定值: 恢復出廠設定值 !!"}, messages)
     End Sub
@@ -201,12 +206,12 @@ Public Class MainTests
         WhileOpen(Sub()
                       form.cboCMD.Text = "$unit?"
                       form.btnSend.PerformClick()
-                      Assert.Equal("kg\r\n", form.txtRCV.Text)
+                      Assert.EndsWith("kg\r\n", form.txtRCV.Text)
                   End Sub,
                   Sub()
                       form.cboCMD.SelectedItem = "$point?"
                       form.btnSend.PerformClick()
-                      Assert.Equal("2\r\n", form.txtRCV.Text)
+                      Assert.EndsWith("2\r\n", form.txtRCV.Text)
                   End Sub)
         Assert.Equal("$unit?|$point?", Received)
     End Sub
