@@ -44,14 +44,13 @@ Public Class MainTests
     End Sub
 
     ' Shows the form as the program does.
-    Private Function Start() As Main
+    Private Sub Start()
         current = Me
         boxes.Start()
         form = New Main
         form.Show()
         Application.DoEvents()
-        Return form
-    End Function
+    End Sub
 
     ' Answers each open message box with answer, keeping its caption and text in messages, and
     ' closes the port once a step has run for 5 s, so that a wait that never ends fails its test.
