@@ -287,28 +287,32 @@ Public Class Main
 
     Private Sub btnGetCom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetCom.Click
         Try
-            Dim objSearcher As New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity ")
-            Dim sBuf As String = Nothing
+            Using objSearcher As New ManagementObjectSearcher("SELECT * FROM Win32_PnPEntity ")
+                Dim sBuf As String = Nothing
 
-            'objItem.Name='通訊埠 (Com1)'
-            'objItem.ConfigManagerErrorCode=0
-            'objItem.Description='通訊埠'
-            'objItem.Caption='通訊埠 (Com1)'
-            'objItem.PNPDeviceID='ACPI\PNP0501\3&267A616A&1'
+                'objItem.Name='通訊埠 (Com1)'
+                'objItem.ConfigManagerErrorCode=0
+                'objItem.Description='通訊埠'
+                'objItem.Caption='通訊埠 (Com1)'
+                'objItem.PNPDeviceID='ACPI\PNP0501\3&267A616A&1'
 
-            For Each sCom As String In System.IO.Ports.SerialPort.GetPortNames
-                '加入清單
-                For Each objItem As ManagementObject In objSearcher.Get()
-                    ' The closing parenthesis keeps COM1 from matching a name containing (COM10).
-                    ' The index must be above 0, so a name that starts with the parenthesis is not
-                    ' listed.
-                    If objItem("Name").ToString.IndexOf("(" & sCom & ")") > 0 Then
-                        sBuf += CStr(objItem("Name")) & vbCrLf
-                    End If
+                For Each sCom As String In System.IO.Ports.SerialPort.GetPortNames
+                    '加入清單
+                    Using objItems As ManagementObjectCollection = objSearcher.Get()
+                        For Each objItem As ManagementObject In objItems
+                            ' The closing parenthesis keeps COM1 from matching a name containing
+                            ' (COM10). The index must be above 0, so a name that starts with the
+                            ' parenthesis is not listed. A device without a name reads as "" and is
+                            ' not listed.
+                            If Convert.ToString(objItem("Name")).IndexOf("(" & sCom & ")") > 0 Then
+                                sBuf += CStr(objItem("Name")) & vbCrLf
+                            End If
+                        Next
+                    End Using
                 Next
-            Next
-            ' sBuf stays Nothing when no device matches, so the box shows no text.
-            MessageBox.Show(sBuf, "通訊埠", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                ' sBuf stays Nothing when no device matches, so the box shows no text.
+                MessageBox.Show(sBuf, "通訊埠", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "通訊埠", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
