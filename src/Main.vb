@@ -99,16 +99,16 @@ Public Class Main
     Private Sub setRS232()
         Dim iSpeed As Integer = CInt(cboSpeed.SelectedItem.ToString)
         Dim iDataBit As Integer = CInt(cboDataBit.SelectedItem.ToString)
-        Dim ePairty As Parity
+        Dim eParity As Parity
 
         '目前只有取N、E都可，所以要特別處理一下變數
         Select Case cboParity.Text
             Case "None"
-                ePairty = Parity.None
+                eParity = Parity.None
             Case "Even"
-                ePairty = Parity.Even
+                eParity = Parity.Even
             Case "Odd"
-                ePairty = Parity.Odd
+                eParity = Parity.Odd
         End Select
 
         Dim eStopBit As StopBits
@@ -121,7 +121,7 @@ Public Class Main
                 eStopBit = StopBits.Two
         End Select
 
-        rs232 = New SerialPort(cboCom.SelectedItem.ToString, iSpeed, ePairty, iDataBit, eStopBit)
+        rs232 = New SerialPort(cboCom.SelectedItem.ToString, iSpeed, eParity, iDataBit, eStopBit)
     End Sub
 
     Private Sub btnRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun.Click
