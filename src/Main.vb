@@ -22,7 +22,7 @@ Public Class Main
 
             Do
                 If rs232.BytesToRead > 0 Then
-                    sResult += rs232.ReadExisting.ToString
+                    sResult += rs232.ReadExisting
                     Threading.Thread.Sleep(Delay)
                     If rs232.BytesToRead = 0 Then
                         Exit Do
@@ -67,7 +67,7 @@ Public Class Main
     End Sub
 
     Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "MELVEFEN-RS 荷重元 " & String.Format("v{0}", My.Application.Info.Version.ToString)
+        Me.Text = "MELVEFEN-RS 荷重元 " & String.Format("v{0}", My.Application.Info.Version)
         '載入視窗設定
         Me.Left = My.Settings.FormX
         Me.Top = My.Settings.FormY
