@@ -1,4 +1,4 @@
-' The jobs of ../shared/JOBS.md through the program's own Main form, against the stand-in load cell,
+' The console's jobs through the program's own Main form, against the stand-in load cell,
 ' which each test starts anew on a pseudo terminal linked as Port.
 Public Class MainTests
     Implements IDisposable
